@@ -1,0 +1,49 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ChannelNameToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents IndexToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents saveas As ContextMenuStrip
+    Friend WithEvents CopyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TheCachedFileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TheNameOfTheVideoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TheURLOfTheVideoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
+    Friend WithEvents AxWindowsMediaPlayer1 As AxWMPLib.AxWindowsMediaPlayer
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents TrackBar1 As TrackBar
+    Friend WithEvents TrackBar2 As TrackBar
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UpdateOnStartupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PlayPauseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button4 As Button
+    Friend WithEvents StatusToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AaaaaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReloadUnusedHistoryWhenUpdatingToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RenameTheMainWindowToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents WebsiteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ManageSavedPathsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ShowANotificationWhenUpdateIsCompletedToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutoPlayNextTrackLengthToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As ToolStripMenuItem
+    Friend WithEvents InfoForWindow10UsersToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutomaticallRemoveDuplicatesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents AutomaticallyResizeColumnsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CachingAndDownloadBitrateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As ToolStripMenuItem
+End Class
