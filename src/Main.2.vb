@@ -102,6 +102,13 @@ Partial Public Class Main
                 Invoke(New SetTextHandler(AddressOf SetText), New Object() {outLine.Data + "///////" + sendingProcess.StartInfo.Arguments})
             Catch ex As Exception
             End Try
+        ElseIf outLine.Data Is Nothing Then
+            ' The end of the output means the process has exited: it leaves processlist as
+            ' killprocess does, unless it was killed already.
+            Try
+                Invoke(New MethodInvoker(Sub() If processlist.Contains(sendingProcess) Then killprocess(sendingProcess)))
+            Catch ex As Exception
+            End Try
         End If
     End Sub
 
@@ -128,6 +135,7 @@ Partial Public Class Main
         AddHandler proc.ErrorDataReceived, AddressOf ErrorProcessus
 
         proc.BeginOutputReadLine()
+        proc.BeginErrorReadLine()
         processlist.Add(proc)
     End Sub
 
@@ -251,7 +259,7 @@ Partial Public Class Main
                 Next
             End If
         Else
-            If caledtype = "--get-title " Then
+            If caledtype = "--get-title -- """ Then
                 For Each item As ListViewItem In ListView1.Items
                     If item.SubItems(1).Text = link Then
 

@@ -24,6 +24,16 @@ Partial Public Class Main
             paths = New Specialized.StringCollection 'Is an empty settings
         End If
         IndexToolStripMenuItem.Checked = Not My.Settings.sortbychannelname
+        ChannelNameToolStripMenuItem.Checked = My.Settings.sortbychannelname
+        UpdateOnStartupToolStripMenuItem.Checked = My.Settings.updateonstartup
+        ReloadUnusedHistoryWhenUpdatingToolStripMenuItem.Checked = My.Settings.reloadhistory
+        ShowANotificationWhenUpdateIsCompletedToolStripMenuItem.Checked = My.Settings.notifendupdate
+        AutomaticallRemoveDuplicatesToolStripMenuItem.Checked = My.Settings.removeduplicates
+        AutomaticallyResizeColumnsToolStripMenuItem.Checked = My.Settings.resizecolumns
+        AutomaticallyUpdateMusicTrackerToolStripMenuItem.Checked = My.Settings.autoupdate
+        LaunchOnStartupToolStripMenuItem.Checked = My.Settings.launchdebug
+        RenameTheMainWindowToolStripMenuItem.Checked = My.Settings.renamewindow
+        DarkModeToolStripMenuItem.Checked = My.Settings.darkmode
         MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem.Checked = My.Settings.markasplayed
         darkmode(My.Settings.darkmode)
         For Each item As ToolStripMenuItem In CachingAndDownloadBitrateToolStripMenuItem.DropDownItems 'Load checked state to UI item

@@ -313,6 +313,19 @@ Partial Public Class Main
         darkmode(DarkModeToolStripMenuItem.Checked)
     End Sub
 
+    Private Sub OptionsItems_Click(sender As Object, e As EventArgs) Handles UpdateOnStartupToolStripMenuItem.Click, ReloadUnusedHistoryWhenUpdatingToolStripMenuItem.Click, ShowANotificationWhenUpdateIsCompletedToolStripMenuItem.Click, AutomaticallRemoveDuplicatesToolStripMenuItem.Click, AutomaticallyResizeColumnsToolStripMenuItem.Click, AutomaticallyUpdateMusicTrackerToolStripMenuItem.Click, LaunchOnStartupToolStripMenuItem.Click, RenameTheMainWindowToolStripMenuItem.Click, DarkModeToolStripMenuItem.Click
+        'Store the checked state of the Options items, which Main_Load shows again
+        My.Settings.updateonstartup = UpdateOnStartupToolStripMenuItem.Checked
+        My.Settings.reloadhistory = ReloadUnusedHistoryWhenUpdatingToolStripMenuItem.Checked
+        My.Settings.notifendupdate = ShowANotificationWhenUpdateIsCompletedToolStripMenuItem.Checked
+        My.Settings.removeduplicates = AutomaticallRemoveDuplicatesToolStripMenuItem.Checked
+        My.Settings.resizecolumns = AutomaticallyResizeColumnsToolStripMenuItem.Checked
+        My.Settings.autoupdate = AutomaticallyUpdateMusicTrackerToolStripMenuItem.Checked
+        My.Settings.launchdebug = LaunchOnStartupToolStripMenuItem.Checked
+        My.Settings.renamewindow = RenameTheMainWindowToolStripMenuItem.Checked
+        My.Settings.darkmode = DarkModeToolStripMenuItem.Checked
+    End Sub
+
     Private Sub darkmode(activate As Boolean)
         If activate Then
             Dim clr As New Color
