@@ -1,0 +1,32 @@
+Public Class editchannel
+    ' The row being edited, or Nothing when the dialog adds a new channel.
+    Dim row As ListViewItem = Nothing
+
+    Private Sub editchannel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The Tracking List opens this dialog with the row to edit selected, or with no selection
+        ' to add a channel.
+        If channels.ListView1.SelectedItems.Count > 0 Then
+            row = channels.ListView1.SelectedItems(0)
+            Text = "Edit Channel"
+            TextBox1.Text = row.Text
+            If row.SubItems.Count > 2 Then
+                TextBox2.Text = row.SubItems(2).Text
+            End If
+        End If
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim URL As String = TextBox1.Text.Trim
+        Dim lastseen As String = TextBox2.Text.Trim
+        If URL = "" Then Exit Sub
+        If row Is Nothing Then
+            channels.addchannelengine(URL, lastseen)
+        Else
+            row.Text = URL
+            While row.SubItems.Count < 3
+                row.SubItems.Add("")
+            End While
+            row.SubItems(2).Text = lastseen
+        End If
+    End Sub
+End Class
