@@ -122,7 +122,7 @@ Module YoutubeDl
             If ch IsNot Nothing Then
                 list.AddRange(ch.Tracks)
             Else
-                list.Add(FindTrack(url))
+                list.Add(FindTrack(url, "channel or track"))
             End If
             For Each t As Track In list
                 If flags.Contains("--get-id") Then Say(t.Id) Else Say(ToJson(t))
@@ -206,14 +206,14 @@ Module YoutubeDl
         Return Nothing
     End Function
 
-    Function FindTrack(url As String) As Track
+    Function FindTrack(url As String, Optional what As String = "track") As Track
         For Each ch As Channel In channels
             For Each t As Track In ch.Tracks
                 If Normal(t.Url) = Normal(url) Then Return t
             Next
         Next
         If FindChannel(url) IsNot Nothing Then Throw New Failure("this call needs a track URL, not a channel: " & url)
-        Throw New Failure("Unsupported URL or unknown track: " & url)
+        Throw New Failure("Unsupported URL or unknown " & what & ": " & url)
     End Function
 
     Function JsonText(s As String) As String
