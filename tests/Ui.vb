@@ -5,7 +5,7 @@ Imports System.Threading
 ''' Runs the program's forms as a person would: starts the program, waits for its work while the
 ''' message loop runs, and answers its message boxes and dialogs.
 ''' </summary>
-Public Module Ui
+Friend Module Ui
     Public ReadOnly Forms As MusicTracker.My.MyProject.MyForms = MusicTracker.My.MyProject.Forms
     Public ReadOnly Messages As New List(Of String)
     ' Answers given to the next message boxes, in order; No when none is left.
@@ -17,10 +17,10 @@ Public Module Ui
     ''' <summary>Fresh settings and an empty cache folder, as on a new machine.</summary>
     Public Sub Reset()
         CloseAll()
-        MusicTracker.My.Settings.Reset()
-        MusicTracker.My.Settings.quitconfirm = "No"
-        MusicTracker.My.Settings.autoupdate = False
-        MusicTracker.My.Settings.previousversion = MusicTracker.My.Settings.version
+        Settings.Reset()
+        Settings.quitconfirm = "No"
+        Settings.autoupdate = False
+        Settings.previousversion = Settings.version
         Messages.Clear()
         Answers.Clear()
         OnDialog = Nothing
@@ -28,9 +28,15 @@ Public Module Ui
         If Watcher Is Nothing Then Watcher = New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
     End Sub
 
+    Public ReadOnly Property Settings As MusicTracker.My.MySettings
+        Get
+            Return MusicTracker.My.Settings
+        End Get
+    End Property
+
     Public ReadOnly Property Cache As String
         Get
-            Return My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
+            Return MusicTracker.My.MyProject.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
         End Get
     End Property
 
