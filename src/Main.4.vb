@@ -348,9 +348,9 @@ Partial Public Class Main
         End If
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             savefile(IIf(My.Settings.saveplayingfile, playingfileindex, ListView1.SelectedItems(0).Index), SaveFileDialog1.FileName, IIf(My.Settings.saveplayingfile, ListView1.Items(playingfileindex).SubItems(1).Text, ListView1.SelectedItems(0).SubItems(1).Text))
-            ' This keeps everything up to and including the last backslash, so "C:\Music\a.mp3"
-            ' gives "C:\Music\".
-            Dim folder As String = Mid(SaveFileDialog1.FileName, 1, InStrRev(SaveFileDialog1.FileName, "\"))
+            ' This keeps everything up to and including the last backslash (or slash, as Mono's
+            ' dialog writes), so "C:\Music\a.mp3" gives "C:\Music\".
+            Dim folder As String = Mid(SaveFileDialog1.FileName, 1, InStrRev(SaveFileDialog1.FileName.Replace("/", "\"), "\"))
             Dim position As Integer = -1
             For Each path As String In paths
                 If path = folder Then

@@ -125,7 +125,7 @@ Namespace AxWMPLib
         Inherits Control
         Implements System.ComponentModel.ISupportInitialize
 
-        Private ReadOnly controls As New WMPLib.WMPControls
+        Private ReadOnly player As New WMPLib.WMPControls
         Private path As String = ""
 
         Public Property OcxState As AxHost.State
@@ -135,20 +135,20 @@ Namespace AxWMPLib
 
         Public ReadOnly Property Ctlcontrols As WMPLib.WMPControls
             Get
-                Return controls
+                Return player
             End Get
         End Property
 
         Public ReadOnly Property currentMedia As WMPLib.WMPMedia
             Get
-                Return controls.media
+                Return player.media
             End Get
         End Property
 
         Public ReadOnly Property playState As WMPLib.WMPPlayState
             Get
-                controls.Advance()
-                Return controls.state
+                player.Advance()
+                Return player.state
             End Get
         End Property
 
@@ -160,9 +160,9 @@ Namespace AxWMPLib
             Set(value As String)
                 path = If(value, "")
                 If path = "" Then
-                    controls.Unload()
+                    player.Unload()
                 Else
-                    controls.Load(ProbeDuration(path.Replace("\", "/")))
+                    player.Load(ProbeDuration(path.Replace("\", "/")))
                 End If
             End Set
         End Property

@@ -24,6 +24,7 @@ Friend Module Ui
         Messages.Clear()
         Answers.Clear()
         OnDialog = Nothing
+        If IO.Directory.Exists(Cache) Then IO.Directory.Delete(Cache, True)
         IO.Directory.CreateDirectory(Cache)
         If Watcher Is Nothing Then Watcher = New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
     End Sub
@@ -40,11 +41,13 @@ Friend Module Ui
         End Get
     End Property
 
-    ''' <summary>Starts the program as its start does: MyApplication makes Main the main form.</summary>
-    Public Function Start() As MusicTracker.Main
+    ''' <summary>Starts the program as its start does: MyApplication makes Main the main form. The
+    ''' startup check waits 4 s; it is left on only when a test asks for it.</summary>
+    Public Function Start(Optional startupcheck As Boolean = False) As MusicTracker.Main
         Dim app = MusicTracker.My.MyProject.Application
         app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
-        Dim main As Form = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
+        Dim main As MusicTracker.Main = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
+        main.updatertimer.Enabled = startupcheck
         main.Show()
         Pump()
         Return main
@@ -59,6 +62,28 @@ Friend Module Ui
         Forms.history = Nothing
         Forms.processes = Nothing
         Pump()
+    End Sub
+
+    ''' <summary>Calls a member that the form keeps private, as its event would.</summary>
+    Public Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+        Return target.GetType().GetMethod(name, flags).Invoke(target, args)
+    End Function
+
+    Public Sub Click(form As Control, text As String)
+        For Each c As Control In form.Controls
+            If TypeOf c Is Button AndAlso c.Text = text Then
+                CType(c, Button).PerformClick()
+                Exit Sub
+            End If
+            Click(c, text)
+        Next
+    End Sub
+
+    ''' <summary>Fills the file name box of Mono's file dialog and presses its button.</summary>
+    Public Sub ChooseFile(dialog As Form, path As String)
+        dialog.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path
+        Click(dialog, If(dialog.Text = "Open", "Open", "Save"))
     End Sub
 
     ''' <summary>Runs the message loop until the condition holds, or fails after the time limit.</summary>

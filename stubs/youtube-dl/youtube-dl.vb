@@ -126,6 +126,8 @@ Module YoutubeDl
             End If
             For Each t As Track In list
                 If flags.Contains("--get-id") Then Say(t.Id) Else Say(ToJson(t))
+                ' Each entry of a channel takes a page of its own to read
+                Threading.Thread.Sleep(300)
             Next
             Return 0
         End If
@@ -274,7 +276,8 @@ Module YoutubeDl
             Dim script As String = cmd.Replace("\", "/")
             Dim code As Integer
             If File.Exists(script) Then
-                err = RunTool("/bin/sh", Quote(script) & " " & Quote(target), code)
+                ' The script's text is read without its byte order mark, which sh would take for a command
+                err = RunTool("/bin/sh", "-c " & Quote(File.ReadAllText(script)) & " sh " & Quote(target), code)
             Else
                 err = RunTool("/bin/sh", "-c " & Quote(cmd & " '" & target.Replace("'", "'\''") & "'"), code)
             End If
