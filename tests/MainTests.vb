@@ -75,6 +75,20 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub StartupCheckStopsWhenAToolIsMissingBesideTheProgram()
+        Dim ffprobe = IO.Path.Combine(Application.StartupPath, "ffprobe.exe")
+        IO.File.Move(ffprobe, ffprobe & ".away")
+        Try
+            Dim main As Main = Ui.Start(startupcheck:=True)
+            Ui.WaitFor(Function() Ui.Messages.Count > 0, 15)
+            Assert.StartsWith("FATAL ERROR : youtube-dl.exe, ffmpeg.exe or ffprobe.exe are missing.", Ui.Messages(0))
+            Ui.WaitFor(Function() Not main.Visible)
+        Finally
+            IO.File.Move(ffprobe & ".away", ffprobe)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UpdateListsNewTracksStopsAtTheLastSeenAndStoresTheNewest()
         Dim main As Main = Updated(One, "One", "one2", Two, "Two", "", Artist, "Artist", "city-rain")
         Dim urls = main.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToList()
