@@ -343,7 +343,6 @@ Public Class MainTests
     <Fact>
     Public Sub UpdateYoutubeDlRunsItsUpdate()
         Dim main As Main = Ui.Start()
-        Dim before = Process.GetProcesses().Length
         main.UpdateYoutubedlToolStripMenuItem.PerformClick()
         Assert.Empty(Ui.Messages)
     End Sub
