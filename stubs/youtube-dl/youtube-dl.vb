@@ -11,8 +11,8 @@
 ' is http://www.youtube.com/watch?v=<id> (https accepted); a SoundCloud track's URL is
 ' https://soundcloud.com/<artist>/<slug>, <artist> being the channel URL's last part.
 '
-' Calls understood: -i --get-id -- <channel>, -i --dump-json -- <channel or track>,
-' --get-title -- <track>, [-x --audio-format F --audio-quality NK] -o <template> [--exec <cmd>]
+' Calls understood: -i --get-id -- <channel>, -i --dump-json -- <channel>,
+' --get-title -- <track>, [-x --audio-format F --audio-quality NK] -o <template> [--exec <script>]
 ' <track>, -u <id> -p <password> --skip-download --mark-watched -- <track>, --update.
 
 Module YoutubeDl
@@ -118,13 +118,8 @@ Module YoutubeDl
 
         If flags.Contains("--get-id") OrElse flags.Contains("--dump-json") Then
             Dim ch As Channel = FindChannel(url)
-            Dim list As New List(Of Track)
-            If ch IsNot Nothing Then
-                list.AddRange(ch.Tracks)
-            Else
-                list.Add(FindTrack(url, "channel or track"))
-            End If
-            For Each t As Track In list
+            If ch Is Nothing Then Throw New Failure("Unsupported URL or unknown channel: " & url)
+            For Each t As Track In ch.Tracks
                 If flags.Contains("--get-id") Then Say(t.Id) Else Say(ToJson(t))
                 ' Each entry of a channel takes a page of its own to read
                 Threading.Thread.Sleep(300)
@@ -208,14 +203,13 @@ Module YoutubeDl
         Return Nothing
     End Function
 
-    Function FindTrack(url As String, Optional what As String = "track") As Track
+    Function FindTrack(url As String) As Track
         For Each ch As Channel In channels
             For Each t As Track In ch.Tracks
                 If Normal(t.Url) = Normal(url) Then Return t
             Next
         Next
-        If FindChannel(url) IsNot Nothing Then Throw New Failure("this call needs a track URL, not a channel: " & url)
-        Throw New Failure("Unsupported URL or unknown " & what & ": " & url)
+        Throw New Failure("Unsupported URL or unknown track: " & url)
     End Function
 
     Function JsonText(s As String) As String
@@ -232,16 +226,8 @@ Module YoutubeDl
     End Function
 
     Function ToJson(t As Track) As String
-        Dim basename As String = If(t.Channel.IsSoundCloud, t.Id, "watch")
-        Dim pairs As New List(Of String) From {
-            """id"": " & JsonText(t.Id),
-            """title"": " & JsonText(t.Title),
-            """duration"": " & t.Seconds,
-            """uploader"": " & JsonText(If(t.Channel.IsSoundCloud, t.Channel.Artist, "")),
-            """extractor"": " & JsonText(If(t.Channel.IsSoundCloud, "soundcloud", "youtube")),
-            """webpage_url"": " & JsonText(t.Url),
-            """webpage_url_basename"": " & JsonText(basename)}
-        Return "{" & String.Join(", ", pairs) & "}"
+        Return "{""title"": " & JsonText(t.Title) & ", ""webpage_url"": " & JsonText(t.Url) &
+            ", ""webpage_url_basename"": " & JsonText(t.Id) & "}"
     End Function
 
     Function Download(t As Track, opts As Dictionary(Of String, String)) As Integer
@@ -251,8 +237,8 @@ Module YoutubeDl
             Dim q As String = opts("--audio-quality").TrimEnd("K"c, "k"c)
             If Not Integer.TryParse(q, kbps) OrElse kbps < 8 Then Throw New Failure("invalid audio quality: " & opts("--audio-quality"))
         End If
-        Dim template As String = If(opts.ContainsKey("-o"), opts("-o"), "%(title)s-%(id)s.%(ext)s")
-        Dim target As String = template.Replace("%(ext)s", format).Replace("%(id)s", t.Id).Replace("%(title)s", t.Title).Replace("\", "/")
+        If Not opts.ContainsKey("-o") Then Throw New Failure("this stand-in needs -o")
+        Dim target As String = opts("-o").Replace("%(ext)s", format).Replace("\", "/")
         Dim folder As String = Path.GetDirectoryName(Path.GetFullPath(target))
         If Not String.IsNullOrEmpty(folder) Then Directory.CreateDirectory(folder)
 
@@ -275,12 +261,10 @@ Module YoutubeDl
             Say("[exec] Executing command: " & cmd & " '" & target & "'")
             Dim script As String = cmd.Replace("\", "/")
             Dim code As Integer
-            If File.Exists(script) Then
-                ' The script's text is read without its byte order mark, which sh would take for a command
-                err = RunTool("/bin/sh", "-c " & Quote(File.ReadAllText(script)) & " sh " & Quote(target), code)
-            Else
-                err = RunTool("/bin/sh", "-c " & Quote(cmd & " '" & target.Replace("'", "'\''") & "'"), code)
-            End If
+            If Not File.Exists(script) Then Throw New Failure("Command returned error code 127")
+            ' The command is a script; its text is read without its byte order mark, which sh would
+            ' take for a command
+            err = RunTool("/bin/sh", "-c " & Quote(File.ReadAllText(script)) & " sh " & Quote(target), code)
             If err IsNot Nothing Then Throw New Failure("Command returned error code " & code)
         End If
         Return 0
