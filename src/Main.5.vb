@@ -191,6 +191,7 @@ Partial Public Class Main
         If Not System.IO.File.Exists(Application.StartupPath & "\youtube-dl.exe") Or Not System.IO.File.Exists(Application.StartupPath & "\ffmpeg.exe") Or Not System.IO.File.Exists(Application.StartupPath & "\ffprobe.exe") Then
             MsgBox("FATAL ERROR : youtube-dl.exe, ffmpeg.exe or ffprobe.exe are missing. Please reinstall Dalmeza MusicTracker.", MsgBoxStyle.Critical + MsgBoxStyle.SystemModal)
             Application.Exit()
+            Exit Sub
         End If
         If My.Settings.previousversion <> My.Settings.version Then
             My.Settings.previousversion = My.Settings.version

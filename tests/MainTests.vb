@@ -76,15 +76,18 @@ Public Class MainTests
 
     <Fact>
     Public Sub StartupCheckStopsWhenAToolIsMissingBesideTheProgram()
-        Dim ffprobe = IO.Path.Combine(Application.StartupPath, "ffprobe.exe")
-        IO.File.Move(ffprobe, ffprobe & ".away")
+        Dim tool = IO.Path.Combine(Application.StartupPath, "youtube-dl.exe")
+        IO.File.Move(tool, tool & ".away")
         Try
+            Ui.Settings.channels = Collection(One, "One", "one2")
+            Ui.Settings.updateonstartup = True
             Dim main As Main = Ui.Start(startupcheck:=True)
             Ui.WaitFor(Function() Ui.Messages.Count > 0, 15)
             Assert.StartsWith("FATAL ERROR : youtube-dl.exe, ffmpeg.exe or ffprobe.exe are missing.", Ui.Messages(0))
             Ui.WaitFor(Function() Not main.Visible)
+            Assert.Equal("Update", main.ToolStripButton1.Text) ' the check ends there: no update starts
         Finally
-            IO.File.Move(ffprobe & ".away", ffprobe)
+            IO.File.Move(tool & ".away", tool)
         End Try
     End Sub
 
