@@ -370,7 +370,7 @@ Partial Public Class Main
             Else
                 AxWindowsMediaPlayer1.URL = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & playingfileindex + 1 & ".mp3"
                 Label1.Text = ListView1.Items(playingfileindex + 1).SubItems(2).Text
-                Label3.Text = playingfileindex + 1
+                Label3.Text = playingfileindex + 2
                 Label4.Text = ListView1.Items(playingfileindex + 1).Text
                 If EnsureItIsVisibleOnTheListToolStripMenuItem.Checked Then ListView1.Items(playingfileindex + 1).EnsureVisible()
                 If SelectItToolStripMenuItem.Checked Then ListView1.Items(playingfileindex + 1).Selected = True

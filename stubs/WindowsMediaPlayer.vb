@@ -45,8 +45,7 @@ Namespace WMPLib
         Friend Sub Load(duration As Double)
             media = New WMPMedia With {.duration = duration}
             loaded = True
-            startposition = 0
-            clock.Reset()
+            [stop]()
             play()
         End Sub
 

@@ -182,7 +182,8 @@ Public Class MainTests
         Ui.WaitFor(Function() main.AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsPlaying)
         Ui.WaitFor(Function() second.SubItems(3).Text = "Cached")
         Ui.WaitFor(Function() main.AxWindowsMediaPlayer1.URL.EndsWith("\1.mp3"), 10)
-        Assert.Equal(second.SubItems(2).Text, main.Label1.Text)
+        Assert.Equal({second.SubItems(2).Text, "2"}, {main.Label1.Text, main.Label3.Text})
+        Ui.WaitFor(Function() main.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition >= 1)
         Assert.True(second.Selected)
         Assert.Equal(second.SubItems(2).Text & " - Dalmeza MusicTracker 1.1.4", main.Text)
     End Sub
