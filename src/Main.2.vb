@@ -360,6 +360,7 @@ Partial Public Class Main
                     ' Marking as played is turned off after a failed login so it is not retried
                     ' with the same credentials.
                     My.Settings.markasplayed = False
+                    MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem.Checked = False
                 End If
             End If
         End If

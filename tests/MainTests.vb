@@ -218,6 +218,18 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub MarkAsPlayedWithARefusedLoginSaysSoAndTurnsTheOptionOff()
+        Ui.Settings.markasplayed = True
+        Ui.Settings.ytid = "tester"
+        Ui.Settings.ytpwd = "wrong"
+        Dim main As Main = Updated(One, "One", "one2")
+        Play(main, Row(main, "Third Song"))
+        Ui.WaitFor(Function() Ui.Messages.Count > 0, 20)
+        Assert.Equal("Unable to log in : wrong ID or password !", Ui.Messages.Single())
+        Assert.False(main.MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem.Checked)
+    End Sub
+
+    <Fact>
     Public Sub SaveCopiesTheCachedTrackToARememberedFolderAndAsksBeforeReplacing()
         Dim main As Main = Updated(One, "One", "one2")
         Dim third = Row(main, "Third Song")
