@@ -22,11 +22,13 @@ Public Class editchannel
         If row Is Nothing Then
             channels.addchannelengine(URL, lastseen)
         Else
-            row.Text = URL
-            While row.SubItems.Count < 3
-                row.SubItems.Add("")
-            End While
-            row.SubItems(2).Text = lastseen
+            ' The edited channel is stored as Add stores it, in the row's place.
+            Dim index As Integer = row.Index
+            row.Remove()
+            channels.addchannelengine(URL, lastseen)
+            Dim edited As ListViewItem = channels.ListView1.Items(channels.ListView1.Items.Count - 1)
+            edited.Remove()
+            channels.ListView1.Items.Insert(index, edited)
         End If
     End Sub
 End Class

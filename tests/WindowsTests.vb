@@ -94,11 +94,12 @@ Public Class WindowsTests
         Ui.OnDialog = Sub(f)
                           Dim edit = CType(f, editchannel)
                           Assert.Equal(One, edit.TextBox1.Text)
-                          edit.TextBox2.Text = "one3"
+                          edit.TextBox2.Text = "https://www.youtube.com/watch?v=one3&t=5"
                           edit.Button1.PerformClick()
                       End Sub
         Ui.Run(list, "ListView1_MouseDoubleClick", list.ListView1, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
-        Assert.Equal(One & "|One|one3", Rows(list.ListView1)(0))
+        Assert.Equal(One & "|Getting Channel Name...|one3", Rows(list.ListView1)(0))
+        list.ListView1.Items(0).Selected = True
         list.ToolStripButton2.PerformClick()
         Assert.Equal({"https://soundcloud.com/artist|Artist|"}, Rows(list.ListView1))
     End Sub
