@@ -338,7 +338,7 @@ Partial Public Class Main
             If ListView1.Items(playingfileindex).Tag <> "Marked as play" AndAlso ListView1.Items(playingfileindex).SubItems(1).Text.Contains("://www.youtube.com") Then
                 markwatcheddone = True
                 ListView1.Items(playingfileindex).Tag = "Marked as play"
-                threadoperator("-u " & My.Settings.ytid & " -p """ & My.Settings.ytpwd & """ --skip-download --mark-watched -- " & quoteargument(ListView1.Items(playingfileindex).SubItems(1).Text))
+                threadoperator("-u " & quoteargument(My.Settings.ytid) & " -p " & quoteargument(storedpassword()) & " --skip-download --mark-watched -- " & quoteargument(ListView1.Items(playingfileindex).SubItems(1).Text))
                 ' -1 shows the marking run as just started, which puts 0.1 in the marking slot.
                 timeformarkingwatched = -1
             End If
@@ -448,6 +448,18 @@ Partial Public Class Main
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' The account password, which the login box stores protected for the current user. A
+    ''' password that an earlier version stored as plain text is used as it is.
+    ''' </summary>
+    Private Shared Function storedpassword() As String
+        Try
+            Return System.Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(My.Settings.ytpwd), Nothing, DataProtectionScope.CurrentUser))
+        Catch
+            Return My.Settings.ytpwd
+        End Try
+    End Function
 
     ''' <summary>
     ''' Quotes one argument by the Windows command-line rules so the downloader receives it as a

@@ -32,7 +32,7 @@ Partial Public Class Main
         If My.Settings.markasplayed = False Then
             If ytlogin.ShowDialog = Windows.Forms.DialogResult.OK Then
                 My.Settings.ytid = ytlogin.TextBox1.Text
-                My.Settings.ytpwd = ytlogin.TextBox2.Text
+                My.Settings.ytpwd = Convert.ToBase64String(ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(ytlogin.TextBox2.Text), Nothing, DataProtectionScope.CurrentUser))
                 My.Settings.markasplayed = True
                 MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem.Checked = True
             Else

@@ -203,12 +203,13 @@ Public Class MainTests
         Ui.OnDialog = Sub(f)
                           Dim login = CType(f, ytlogin)
                           login.TextBox1.Text = "tester"
-                          login.TextBox2.Text = "secret"
+                          login.TextBox2.Text = "se""cret\"
                           login.Button1.PerformClick()
                       End Sub
         main.MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem.PerformClick()
         Assert.True(Ui.Settings.markasplayed)
-        Assert.Equal({"tester", "secret"}, {Ui.Settings.ytid, Ui.Settings.ytpwd})
+        Assert.Equal("tester", Ui.Settings.ytid)
+        Assert.DoesNotContain("cret", Ui.Settings.ytpwd) ' the password is not stored as plain text
         Dim watched = Environment.GetEnvironmentVariable("YTDL_CATALOGUE") & ".watched"
         IO.File.Delete(watched)
         Play(main, Row(main, "Third Song"))
