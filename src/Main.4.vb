@@ -453,7 +453,7 @@ Partial Public Class Main
         Dim nomfichier As String = ListView1.SelectedItems.Item(0).SubItems(2).Text.Replace("\", "-").Replace("/", "-").Replace("*", "-").Replace("?", " ").Replace(""""c, "'").Replace("<", " ").Replace(">", " ").Replace("|", " ").Replace(":", " ")
         ' The cache file is copied under the track's sanitised name so that the file placed on the
         ' clipboard carries a readable name.
-        File.Copy(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & ListView1.SelectedItems.Item(0).Index + 1 & ".mp3", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & nomfichier & ".mp3")
+        File.Copy(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & ListView1.SelectedItems.Item(0).Index & ".mp3", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & nomfichier & ".mp3", True)
         Dim list As New System.Collections.Specialized.StringCollection()
         list.Add(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & nomfichier & ".mp3")
         My.Computer.Clipboard.SetFileDropList(list)

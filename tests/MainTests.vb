@@ -301,6 +301,11 @@ Public Class MainTests
         main.TheURLOfTheVideoToolStripMenuItem.PerformClick()
         Assert.Equal("http://www.youtube.com/watch?v=one4", Clipboard.GetText())
         Cache(main, fourth)
+        ' The cached file goes to the clipboard under the track's name, again on a second copy
+        For copy As Integer = 1 To 2
+            Ui.Run(main, "TheCachedFileToolStripMenuItem_Click", main, EventArgs.Empty)
+        Next
+        Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(Ui.Cache, "0.mp3")), IO.File.ReadAllBytes(IO.Path.Combine(Ui.Cache, "Fourth Song.mp3")))
         IO.File.WriteAllText(IO.Path.Combine(Ui.Cache, "0.mp3"), "broken")
         main.RedownloadToolStripMenuItem.PerformClick()
         Ui.WaitFor(Function() fourth.SubItems(3).Text = "Cached" AndAlso main.processlist.Count = 0)
