@@ -145,7 +145,11 @@ Partial Public Class Main
             processlist.Remove(p)
 
 
-            p.Kill()
+            ' A process that has exited already can't be killed; it is still closed.
+            Try
+                p.Kill()
+            Catch
+            End Try
             p.Close()
             p.Dispose()
         Catch

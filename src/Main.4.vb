@@ -175,8 +175,8 @@ Partial Public Class Main
     Private Sub AbortAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbortAllToolStripMenuItem.Click
         If MsgBox("Are you sure ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The loop always works on element 0 because RemoveAt(0) shifts the list, and the
-            ' count is read once at the start. A process that throws is left in place, and the
-            ' Clear below removes it anyway.
+            ' count is read once at the start. A process that has exited already can't be
+            ' killed; it is still disposed and removed, so the next pass reaches the next one.
             For count As Integer = 0 To processlist.Count - 1
                 Try
                     ' Arguments starting with "-x --audio-format" mark a caching download, so the
@@ -192,7 +192,10 @@ Partial Public Class Main
                         Catch
                         End Try
                     End If
-                    processlist(0).Kill()
+                    Try
+                        processlist(0).Kill()
+                    Catch
+                    End Try
                     processlist(0).Dispose()
                     processlist.RemoveAt(0)
                 Catch

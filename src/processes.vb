@@ -95,7 +95,12 @@ Public Class processes
                                 ' make the next loop step throw, so each kill leaves the inner
                                 ' loop with Exit For, even on failure.
                                 Main.processlist.Remove(process)
-                                process.Kill()
+                                ' A process that has exited already can't be killed; it is
+                                ' still disposed.
+                                Try
+                                    process.Kill()
+                                Catch
+                                End Try
                                 process.Dispose()
                                 Exit For
                             Catch ex As Exception

@@ -356,6 +356,10 @@ Public Class MainTests
         Dim third = Row(main, "Third Song")
         third.Selected = True
         Ui.Run(main, "ListView1_MouseDoubleClick")
+        ' A process that has ended already, listed first, doesn't stop the others from being killed
+        Dim ended = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("youtube-dl.exe", "--update") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        ended.WaitForExit()
+        main.processlist.Insert(0, ended)
         Ui.Answers.Enqueue(DialogResult.Yes)
         main.AbortAllToolStripMenuItem.PerformClick()
         Assert.Empty(main.processlist)
