@@ -253,10 +253,10 @@ Partial Public Class Main
     Private Sub saveas_Opened() Handles saveas.Opened
         Try
             saveas.Items.Clear()
-            ' IIf evaluates both branches, so both the playing row and the first selected row must
-            ' exist, or the catch closes the menu. The replacements strip characters Windows
+            ' The name is the playing row's or the selected row's, as chosen; if that row is
+            ' missing, the catch closes the menu. The replacements strip characters Windows
             ' forbids in file names; for example "AC/DC: Live?" becomes "AC-DC  Live ".
-            Dim nomfichier As String = IIf(My.Settings.saveplayingfile, ListView1.Items(playingfileindex).SubItems(2).Text, ListView1.SelectedItems(0).SubItems(2).Text).Replace("\", "-").Replace("/", "-").Replace("*", "-").Replace("?", " ").Replace(""""c, "'").Replace("<", " ").Replace(">", " ").Replace("|", " ").Replace(":", " ")
+            Dim nomfichier As String = If(My.Settings.saveplayingfile, ListView1.Items(playingfileindex).SubItems(2).Text, ListView1.SelectedItems(0).SubItems(2).Text).Replace("\", "-").Replace("/", "-").Replace("*", "-").Replace("?", " ").Replace(""""c, "'").Replace("<", " ").Replace(">", " ").Replace("|", " ").Replace(":", " ")
 
 
             Dim browse As New ToolStripMenuItem
@@ -350,7 +350,7 @@ Partial Public Class Main
             SaveFileDialog1.FileName = ListView1.SelectedItems(0).SubItems(2).Text & ".mp3"
         End If
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            savefile(IIf(My.Settings.saveplayingfile, playingfileindex, ListView1.SelectedItems(0).Index), SaveFileDialog1.FileName, IIf(My.Settings.saveplayingfile, ListView1.Items(playingfileindex).SubItems(1).Text, ListView1.SelectedItems(0).SubItems(1).Text))
+            savefile(If(My.Settings.saveplayingfile, playingfileindex, ListView1.SelectedItems(0).Index), SaveFileDialog1.FileName, If(My.Settings.saveplayingfile, ListView1.Items(playingfileindex).SubItems(1).Text, ListView1.SelectedItems(0).SubItems(1).Text))
             ' This keeps everything up to and including the last backslash (or slash, as Mono's
             ' dialog writes), so "C:\Music\a.mp3" gives "C:\Music\".
             Dim folder As String = Mid(SaveFileDialog1.FileName, 1, InStrRev(SaveFileDialog1.FileName.Replace("/", "\"), "\"))

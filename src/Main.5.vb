@@ -165,10 +165,10 @@ Partial Public Class Main
         End If
     End Sub
     Public Function checkifpossiblesaveas() As Boolean
-        If ListView1.SelectedItems.Count = 0 Then
+        If ListView1.SelectedItems.Count = 0 And Not My.Settings.saveplayingfile Then
             Return False
         End If
-        If My.Settings.saveplayingfile = False And ListView1.SelectedItems(0).SubItems.Item(3).Text = "Not Cached" Then
+        If My.Settings.saveplayingfile = False AndAlso ListView1.SelectedItems(0).SubItems.Item(3).Text = "Not Cached" Then
             ListView1_MouseDoubleClick()
             MsgBox("Please wait until the track is cached.")
             Try

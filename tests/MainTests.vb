@@ -249,6 +249,15 @@ Public Class MainTests
         main.savefile(third.Index, folder & "Third Song.mp3", third.SubItems(1).Text)
         Assert.StartsWith("Warning : this file already exists !", Ui.Messages.Single())
         Assert.Equal("kept", IO.File.ReadAllText(folder & "Third Song.mp3"))
+        ' The played file is saved with no row selected
+        Ui.Run(main, "ListView1_MouseDoubleClick")
+        main.ListView1.SelectedItems.Clear()
+        Ui.Settings.saveplayingfile = True
+        IO.File.Delete(folder & "Third Song.mp3")
+        Assert.True(main.checkifpossiblesaveas())
+        main.saveas.Show()
+        main.saveas.Items(6).PerformClick()
+        Assert.True(IO.File.Exists(folder & "Third Song.mp3"))
     End Sub
 
     <Fact>
