@@ -115,7 +115,11 @@ Partial Public Class Main
         ' This gives the killed download processes time to release their files before the cache
         ' folder is deleted.
         Threading.Thread.Sleep(1000)
-        System.IO.Directory.Delete(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, True)
+        ' A file still in use keeps the folder; the settings below are saved all the same.
+        Try
+            System.IO.Directory.Delete(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, True)
+        Catch
+        End Try
         My.Settings.historycoll = historycoll
         My.Settings.paths = paths
         My.Settings.Save()

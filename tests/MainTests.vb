@@ -465,6 +465,22 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub QuitSavesEverythingWhenACachedFileCantBeRemoved()
+        Dim main As Main = Ui.Start()
+        main.paths.Add("/tmp/kept/")
+        ' An immutable file stands for a file still in use
+        Dim locked = IO.Path.Combine(Ui.Cache, "0.mp3")
+        IO.File.WriteAllText(locked, "")
+        Diagnostics.Process.Start("chattr", "+i """ & locked & """").WaitForExit()
+        Try
+            main.Close()
+        Finally
+            Diagnostics.Process.Start("chattr", "-i """ & locked & """").WaitForExit()
+        End Try
+        Assert.Equal({"/tmp/kept/"}, Ui.Settings.paths.Cast(Of String))
+    End Sub
+
+    <Fact>
     Public Sub YoutubeDlErrorsOfferToUpdateIt()
         Ui.Settings.channels = Collection("https://www.youtube.com/channel/UCnone/videos", "None", "")
         Dim main As Main = Ui.Start()
