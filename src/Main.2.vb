@@ -383,7 +383,7 @@ Partial Public Class Main
             If item.SubItems(1).Text = browser.Url.ToString Or Mid(item.SubItems(1).Text, 5) = Mid(browser.Url.ToString, 6) Then
                 ' The last 10 characters of the page title are cut before it is used as the track
                 ' title.
-                item.SubItems(2).Text = Mid(browser.DocumentTitle, 1, Len(browser.DocumentTitle) - 10)
+                item.SubItems(2).Text = Mid(browser.DocumentTitle, 1, Math.Max(Len(browser.DocumentTitle) - 10, 0))
             End If
         Next
 
@@ -391,7 +391,7 @@ Partial Public Class Main
         For Each entry In historycoll
             i += 1
             If entry = browser.Url.ToString Or Mid(entry, 5) = Mid(browser.Url.ToString, 6) Then
-                historycoll.Item(i + 1) = Mid(browser.DocumentTitle, 1, Len(browser.DocumentTitle) - 10)
+                historycoll.Item(i + 1) = Mid(browser.DocumentTitle, 1, Math.Max(Len(browser.DocumentTitle) - 10, 0))
                 Exit For
             End If
         Next

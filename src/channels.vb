@@ -68,10 +68,10 @@ Public Class channels
         Dim s As String = ""
         If m.Url.ToString.Contains("://www.youtube.com") Then
             'YouTube
-            s = Mid(m.DocumentTitle, 1, Len(m.DocumentTitle) - 10)
+            s = Mid(m.DocumentTitle, 1, Math.Max(Len(m.DocumentTitle) - 10, 0))
         ElseIf m.Url.ToString.Contains("soundcloud.com") Then
             'SoundCloud
-            s = Mid(m.DocumentTitle, 1, InStrRev(m.DocumentTitle, "|") - 2)
+            s = Mid(m.DocumentTitle, 1, Math.Max(InStrRev(m.DocumentTitle, "|") - 2, 0))
         End If
         For Each i As ListViewItem In ListView1.Items
             'Find item that corresponds and update its value
