@@ -337,8 +337,8 @@ Partial Public Class Main
                     End If
                 Next
                 For Each entry In historycoll
-                    If entry = link Then
-                        ' The state is three slots after the URL.
+                    If entry = link And results(0).StartsWith("[exec]") Then
+                        ' The state is three slots after the URL, marked once the file is written.
                         historycoll.Item(historycoll.IndexOf(entry) + 3) = "Cached"
                         Exit For
                     End If
