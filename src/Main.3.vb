@@ -203,8 +203,8 @@ Partial Public Class Main
         ' 150/200 = 0.75.
         values(2) = cachingprogress / (100 * Math.Max(cachingprogressdenominator, 1))
         '--- Watch marking event internal code
+        values(3) = 0
         For Each p As Process In processlist
-            values(3) = 0
             If p.StartInfo.Arguments.StartsWith("-u") Then
                 If timeformarkingwatched = -1 Then
                     values(3) = 0.1
