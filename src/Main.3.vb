@@ -150,8 +150,8 @@ Partial Public Class Main
             oldcount -= ListView1.Items.Count
             NotifyIcon1.BalloonTipTitle = "Naming completed !"
             NotifyIcon1.BalloonTipText = "No duplicates found"
-            If oldcount <> 0 And My.Settings.notifendupdate Then NotifyIcon1.BalloonTipText = oldcount & " duplicates removed"
-            NotifyIcon1.ShowBalloonTip(3000)
+            If oldcount <> 0 Then NotifyIcon1.BalloonTipText = oldcount & " duplicates removed"
+            If My.Settings.notifendupdate Then NotifyIcon1.ShowBalloonTip(3000)
             If ToolStripButton5.Checked And ListView1.Items.Count > 0 Then
                 ListView1.Items(0).Selected = True
                 ListView1_MouseDoubleClick()
