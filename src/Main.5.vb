@@ -24,7 +24,7 @@ Partial Public Class Main
     Public Function getstringfromjson(ByVal json As String, ByVal balisename As String) As String
         Dim srch As String = """" + balisename + """: """
         Dim frst As Integer = InStr(json, srch)
-        Dim scnd As Integer = InStr(frst + Len(srch) + 1, json, """")
+        Dim scnd As Integer = InStr(frst + Len(srch), json, """")
         Dim title As String = Mid(json, frst + Len(srch), scnd - (frst + Len(srch)))
         Return title
     End Function
