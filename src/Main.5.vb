@@ -296,7 +296,7 @@ Partial Public Class Main
         For Each item In OptionsToolStripMenuItem.DropDownItems
             If (item.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) AndAlso item.DropDownItems.Count > 0) And item.ToolTipText <> "" Then
                 For Each subitem In item.DropDownItems
-                    If subitem.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) AndAlso subitem.ToolTipText <> "" Then
+                    If subitem.GetType Is GetType(System.Windows.Forms.ToolStripMenuItem) AndAlso subitem.ToolTipText = "" Then
                         subitem.ToolTipText = item.ToolTipText
                     End If
                 Next
