@@ -58,7 +58,7 @@ Public Class history
 
     Private Sub ToolStripTextBox1_TextChanged(sender As Object, e As EventArgs) Handles ToolStripTextBox1.TextChanged
         If ToolStripTextBox1.Text = "" Then
-            Dim font As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+            Static font As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
             For Each lig As ListViewItem In ListView1.Items
                 lig.Font = font
             Next
@@ -67,8 +67,8 @@ Public Class history
             Dim matchingcount As Integer = 0
             ' Non-matching rows are not removed from the list. They are shrunk to a 3pt italic
             ' font, and clearing the filter restores the 8.25pt font.
-            Dim fontbad As New Font("Microsoft Sans Serif", 3, FontStyle.Italic)
-            Dim fontgood As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+            Static fontbad As New Font("Microsoft Sans Serif", 3, FontStyle.Italic)
+            Static fontgood As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
             For Each lig As ListViewItem In ListView1.Items
                 If StrConv(lig.Text + " " + lig.SubItems(1).Text + " " + lig.SubItems(2).Text + " " + lig.SubItems(3).Text + " " + lig.SubItems(4).Text, VbStrConv.Lowercase).Contains(StrConv(ToolStripTextBox1.Text, VbStrConv.Lowercase)) Then
                     lig.Font = fontgood
