@@ -120,6 +120,8 @@ Public Class processes
 
         ' With 30 channels the slider cannot go below 10.
         TrackBar1.Minimum = Main.channelslist.Count / 3
+        ' A raised minimum moves the slider up; the label, gauge and setting follow it.
+        TrackBar1_Scroll(sender, e)
         ProgressBar3.Maximum = My.Settings.maxinstances
     End Sub
 
