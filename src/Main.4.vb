@@ -10,6 +10,8 @@ Partial Public Class Main
             'Actualise le style du fichier joué
             If Not Label1.Text = "" And Label1.Text = item.SubItems(2).Text And item.Index = playingfileindex Then
                 item.Font = playingfont
+                ' The playing row keeps its font, and is counted when it matches the filter.
+                If ToolStripTextBox1.Text <> "" AndAlso StrConv(item.Text & " " & item.SubItems(1).Text & " " & item.SubItems(2).Text & " " & item.SubItems(3).Text, VbStrConv.Lowercase).Contains(StrConv(ToolStripTextBox1.Text, VbStrConv.Lowercase)) Then results += 1
             ElseIf ToolStripTextBox1.Text = "" Then
                 item.Font = normalfont
             ElseIf StrConv(item.Text & " " & item.SubItems(1).Text & " " & item.SubItems(2).Text & " " & item.SubItems(3).Text, VbStrConv.Lowercase).Contains(StrConv(ToolStripTextBox1.Text, VbStrConv.Lowercase)) Then
