@@ -128,15 +128,15 @@ Partial Public Class Main
         working.Refresh()
         working.Close()
     End Sub
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenOnBrowerToolStripMenuItem.Click
+    Private Sub OpenOnBrowerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenOnBrowerToolStripMenuItem.Click
         If ListView1.SelectedItems.Count = 1 Then
             System.Diagnostics.Process.Start(ListView1.SelectedItems.Item(0).SubItems(1).Text)
         End If
     End Sub
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryToolStripMenuItem.Click
+    Private Sub HistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryToolStripMenuItem.Click
         history.Show()
     End Sub
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Dim aboutform As New about
         aboutform.ShowDialog()
     End Sub
@@ -213,7 +213,7 @@ Partial Public Class Main
     Private Sub StartToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartToolStripMenuItem.Click
         DebugConsoleToolStripMenuItem_Click(sender, e)
     End Sub
-    Private Sub ToolStripButton6_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
+    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
         Button4.Enabled = ToolStripButton6.Checked
         NextToolStripMenuItem.Enabled = ToolStripButton6.Checked
     End Sub
@@ -241,12 +241,12 @@ Partial Public Class Main
     Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
         MsgBox("Welcome in Dalmeza MusicTracker ! Thank you for using this software. In this Message Box we want to help you to use it." & vbNewLine & vbNewLine & "1 - First, you have to click on the ''Manage Channels'' button. On this new window, you have to place all YouTube or SoundCloud channels you want to monitor. Open your Internet Browser, go to the homepage of channels you like, copy the link, and past them using the Paste Button. A new window will ask you what is the last video you watched on this channel. You can fill it (by pasting it's URL), or not : if filled, when inspecting the channel, MusicTracker will stop when it will see this video. Be careful : if you don't fill it, MusicTracker will inspect the entire channel, so it can be very long ! This video ID will be updated each time MusicTracker is updated." & vbNewLine & "Repeat this step for each YouTube (or SoundCloud) Channel you wantto monitor, then close the window." & vbNewLine & vbNewLine & "2 - Simply click the Update button ! All new tracks will appear. If you want to listen one, double click on the link on the list. You can also use the main buttons of the interface :" & vbNewLine & "  - The AutoPlay button will automatically start the payback of a track when it is cached, thus avoiding you to double click a second time on the track." & vbNewLine & "  - The Player Mode button transforms MusicTracker into a Media Player, by creating automatically a playlist of all detected tracks." & vbNewLine & "  - The Cache All switch (accessible in the More> menu) will cache all detected tracks automatically, in order to avoid you to wait for a track to be downloaded to listen it. This option is useful when you don't use your computerduring this period, but may consume a lot of space and network during the caching process." & vbNewLine & vbNewLine & "3 - When you find a track you like, simply click the ''Save'' button and save the track anywhere you want !", , "MusicTracker Help")
     End Sub
-    Private Sub ContextMenuStrip1_Opened(sender As Object, e As EventArgs) Handles iconeclic.Opened
+    Private Sub iconeclic_Opened(sender As Object, e As EventArgs) Handles iconeclic.Opened
         TrackNameToolStripMenuItem.Text = Label1.Text & " (" & Label3.Text & " / " & ListView1.Items.Count & ")"
         ' This also reads the playing row, so the list must hold playingfileindex.
         StatusofsongToolStripMenuItem.Text = ListView1.Items.Item(playingfileindex).SubItems(3).Text
     End Sub
-    Private Sub ToolStripButton7_Click_1(sender As Object, e As EventArgs) Handles NextToolStripMenuItem.Click, Button4.Click
+    Private Sub NextToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NextToolStripMenuItem.Click, Button4.Click
         Try
             ' Seeking to one second before the end lets the track finish, and the timer tick then
             ' moves to the next track. Without loaded media this throws and is ignored.

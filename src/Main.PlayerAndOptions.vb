@@ -159,7 +159,7 @@ Partial Public Class Main
     Private Sub ToolStripSplitButton2_ButtonClick(sender As Object, e As EventArgs) Handles ToolStripSplitButton2.ButtonClick
         ToolStripSplitButton2.ShowDropDown()
     End Sub
-    Private Sub ToolStripSplitButton2_DropDownOpening(sender As Object, e As EventArgs) Handles ToolStripSplitButton2.DropDownOpened, SaveAsToolStripMenuItem.DropDownOpened
+    Private Sub ToolStripSplitButton2_DropDownOpened(sender As Object, e As EventArgs) Handles ToolStripSplitButton2.DropDownOpened, SaveAsToolStripMenuItem.DropDownOpened
         If checkifpossiblesaveas() = False Then
             ToolStripSplitButton2.DropDown.Close()
         End If

@@ -29,7 +29,7 @@ Partial Public Class Main
         InitializeComponent()
     End Sub
 
-    Private Sub ManageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         channels.ShowDialog()
     End Sub
 

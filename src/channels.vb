@@ -21,7 +21,7 @@ Public Class channels
         Next
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         'This is the OLD way.
         Dim URL As String = My.Computer.Clipboard.GetText
         Dim lastseen As String = InputBox("Type the Video ID of the last video you viewed (or the last song you listened) on this channel or leave blank to scan the entire channel. Please note scanning the entire channel may take some time.")
@@ -121,7 +121,7 @@ Public Class channels
         m.Navigate(url)
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         'This is the removechannel button
         For Each i As ListViewItem In ListView1.SelectedItems
             ListView1.Items.Remove(i)

@@ -440,7 +440,7 @@ Public Class MainTests
         Ui.WaitFor(Function() main.NotifyIcon1.Text.Contains("Third Song (" & third.Index + 1 & " / 2)"))
         Ui.Run(main, "NotifyIcon1_MouseClick", main.NotifyIcon1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, main.AxWindowsMediaPlayer1.playState)
-        Ui.Run(main, "ContextMenuStrip1_Opened", main.iconeclic, EventArgs.Empty)
+        Ui.Run(main, "iconeclic_Opened", main.iconeclic, EventArgs.Empty)
         Assert.Equal("Third Song (" & third.Index + 1 & " / 2)", main.TrackNameToolStripMenuItem.Text)
         Assert.Equal("Cached", main.StatusofsongToolStripMenuItem.Text)
     End Sub
