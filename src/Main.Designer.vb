@@ -17,7 +17,7 @@ Partial Class Main
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSplitButton2 = New System.Windows.Forms.ToolStripSplitButton()
         Me.saveas = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.AaaaaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PlaceholderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSplitButton1 = New System.Windows.Forms.ToolStripSplitButton()
@@ -202,15 +202,15 @@ Partial Class Main
         '
         'saveas
         '
-        Me.saveas.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AaaaaToolStripMenuItem})
+        Me.saveas.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlaceholderToolStripMenuItem})
         Me.saveas.Name = "saveas"
         Me.saveas.Size = New System.Drawing.Size(105, 26)
         '
-        'AaaaaToolStripMenuItem
+        'PlaceholderToolStripMenuItem
         '
-        Me.AaaaaToolStripMenuItem.Name = "AaaaaToolStripMenuItem"
-        Me.AaaaaToolStripMenuItem.Size = New System.Drawing.Size(104, 22)
-        Me.AaaaaToolStripMenuItem.Text = "aaaaa"
+        Me.PlaceholderToolStripMenuItem.Name = "PlaceholderToolStripMenuItem"
+        Me.PlaceholderToolStripMenuItem.Size = New System.Drawing.Size(104, 22)
+        Me.PlaceholderToolStripMenuItem.Text = "aaaaa"
         '
         'SaveAsToolStripMenuItem
         '

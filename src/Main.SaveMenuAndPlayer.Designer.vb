@@ -20,7 +20,7 @@ Partial Class Main
     Friend WithEvents PlayPauseToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Button4 As Button
     Friend WithEvents StatusToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents AaaaaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PlaceholderToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ReloadUnusedHistoryWhenUpdatingToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RenameTheMainWindowToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
