@@ -159,10 +159,10 @@ Partial Public Class Main
     End Sub
     Private Sub SetText(data As String)
 
-        Dim x As Integer = InStr(data, "///////")
+        Dim marker As Integer = InStr(data, "///////")
         ' "abc///////-i --get-id -- http…" splits into "abc" (output) and the arguments; 7 is the
         ' marker length.
-        Dim results() As String = {Mid(data, 1, x - 1), Mid(data, x + 7)}
+        Dim results() As String = {Mid(data, 1, marker - 1), Mid(data, marker + 7)}
 
         ytdlawnsered(results(1), results(0))
 

@@ -57,51 +57,51 @@ Public Class channels
             End If
         End If
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(lastseen)
-        Dim m As New WebBrowser
+        Dim browser As New WebBrowser
         ' The channel name is filled in asynchronously once the page finishes loading.
-        AddHandler m.DocumentCompleted, AddressOf getchname
-        m.Navigate(URL)
+        AddHandler browser.DocumentCompleted, AddressOf getchname
+        browser.Navigate(URL)
     End Sub
 
     Sub getchname(sender As Object, e As WebBrowserDocumentCompletedEventArgs)
-        Dim m As WebBrowser = sender
-        Dim s As String = ""
-        If m.Url.ToString.Contains("://www.youtube.com") Then
+        Dim browser As WebBrowser = sender
+        Dim channelname As String = ""
+        If browser.Url.ToString.Contains("://www.youtube.com") Then
             'YouTube
-            s = Mid(m.DocumentTitle, 1, Math.Max(Len(m.DocumentTitle) - 10, 0))
-        ElseIf m.Url.ToString.Contains("soundcloud.com") Then
+            channelname = Mid(browser.DocumentTitle, 1, Math.Max(Len(browser.DocumentTitle) - 10, 0))
+        ElseIf browser.Url.ToString.Contains("soundcloud.com") Then
             'SoundCloud
-            s = Mid(m.DocumentTitle, 1, Math.Max(InStrRev(m.DocumentTitle, "|") - 2, 0))
+            channelname = Mid(browser.DocumentTitle, 1, Math.Max(InStrRev(browser.DocumentTitle, "|") - 2, 0))
         End If
         For Each i As ListViewItem In ListView1.Items
             'Find item that corresponds and update its value
-            If i.Text = m.Url.ToString Then
-                i.SubItems(1).Text = s
+            If i.Text = browser.Url.ToString Then
+                i.SubItems(1).Text = channelname
             End If
         Next
-        m.Dispose()
+        browser.Dispose()
         sender.Dispose()
     End Sub
 
     Private Sub channels_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Dim a As New List(Of String)
+        Dim channelslist As New List(Of String)
         For Each i As ListViewItem In ListView1.Items
-            a.Add(i.Text)
+            channelslist.Add(i.Text)
             ' Each row needs two subitems here, or this indexing throws.
-            a.Add(i.SubItems(1).Text)
-            a.Add(i.SubItems(2).Text)
+            channelslist.Add(i.SubItems(1).Text)
+            channelslist.Add(i.SubItems(2).Text)
         Next
-        Main.channelslist = a
-        Dim z As New System.Collections.Specialized.StringCollection
+        Main.channelslist = channelslist
+        Dim channelscoll As New System.Collections.Specialized.StringCollection
         For Each i As ListViewItem In ListView1.Items
-            z.Add(i.Text)
-            z.Add(i.SubItems(1).Text)
-            z.Add(i.SubItems(2).Text)
+            channelscoll.Add(i.Text)
+            channelscoll.Add(i.SubItems(1).Text)
+            channelscoll.Add(i.SubItems(2).Text)
         Next
-        My.Settings.channels = z
+        My.Settings.channels = channelscoll
         Main.sawvideos.Clear()
         ' Adds one empty entry to sawvideos per channel, kept in the same order as the list.
-        For i = 1 To z.Count / 3
+        For i = 1 To channelscoll.Count / 3
             Main.sawvideos.Add("")
         Next
         ' maxinstances only ever grows.
@@ -116,9 +116,9 @@ Public Class channels
         ListView1.Items.Add(url)
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("Getting Channel Name...")
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("uZWhFYDGa-s")
-        Dim m As New WebBrowser
-        AddHandler m.DocumentCompleted, AddressOf getchname
-        m.Navigate(url)
+        Dim browser As New WebBrowser
+        AddHandler browser.DocumentCompleted, AddressOf getchname
+        browser.Navigate(url)
     End Sub
 
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
@@ -138,14 +138,14 @@ Public Class channels
     Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
         'Save to file
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim x As String = ""
+            Dim content As String = ""
             For Each i As ListViewItem In ListView1.Items
-                x &= vbCrLf & i.Text & vbCrLf & i.SubItems(1).Text & vbCrLf & i.SubItems(2).Text
+                content &= vbCrLf & i.Text & vbCrLf & i.SubItems(1).Text & vbCrLf & i.SubItems(2).Text
             Next
             ' Mid from position 2 drops only the leading CR, so the file begins with a lone LF.
             ' Restore strips it when it removes every LF.
-            x = Mid(x, Len(vbCrLf))
-            My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, x, False)
+            content = Mid(content, Len(vbCrLf))
+            My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, content, False)
         End If
     End Sub
 
@@ -153,13 +153,13 @@ Public Class channels
         'Open from file
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ListView1.Items.Clear()
-            Dim x() As String = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName).Split(vbCr)
-            Dim y As Integer = -1
-            For Each i As String In x
-                y += 1
+            Dim pieces() As String = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName).Split(vbCr)
+            Dim index As Integer = -1
+            For Each i As String In pieces
+                index += 1
                 ' Every third piece starts a new row, and the next two become its name and last
                 ' seen.
-                If y Mod 3 = 0 Then
+                If index Mod 3 = 0 Then
                     ListView1.Items.Add(i.Replace(vbLf, ""))
                 Else
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(i.Replace(vbLf, ""))
@@ -170,8 +170,8 @@ Public Class channels
 
     Private Sub ListView1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ListView1.MouseDoubleClick
         If ListView1.SelectedItems.Count = 1 Then
-            Dim u As New editchannel
-            u.ShowDialog()
+            Dim editdialog As New editchannel
+            editdialog.ShowDialog()
         End If
     End Sub
 
@@ -180,8 +180,8 @@ Public Class channels
         For Each i As ListViewItem In ListView1.Items
             i.Selected = False
         Next
-        Dim u As New editchannel
-        u.ShowDialog()
+        Dim editdialog As New editchannel
+        editdialog.ShowDialog()
     End Sub
 
     Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click

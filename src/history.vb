@@ -3,27 +3,27 @@ Public Class history
         ' Main.historycoll is a flat list holding five entries per track: channel, URL, title,
         ' date and status. Starting at -1 makes the first entry index 0, so every index that is a
         ' multiple of 5 begins a new item.
-        Dim pass As Integer = -1
-        Dim test As Boolean
+        Dim index As Integer = -1
+        Dim groupfound As Boolean
         For Each line In Main.historycoll
 
-            pass += 1
+            index += 1
 
-            If pass Mod 5 = 0 Then
+            If index Mod 5 = 0 Then
                 ListView1.Items.Add(line)
 
-                test = False
+                groupfound = False
 
                 ' Each distinct channel name gets one group, matched on the header text.
                 For Each lig As ListViewGroup In ListView1.Groups
                     If lig.Header = ListView1.Items(ListView1.Items.Count - 1).Text Then
                         ListView1.Items(ListView1.Items.Count - 1).Group = lig
-                        test = True
+                        groupfound = True
                         Exit For
                     End If
                 Next
 
-                If test = False Then
+                If groupfound = False Then
                     Dim groupeadd As New ListViewGroup
                     groupeadd.Header = ListView1.Items(ListView1.Items.Count - 1).Text
                     ListView1.Groups.Add(groupeadd)
@@ -90,16 +90,16 @@ Public Class history
         ChannelToolStripMenuItem.Checked = True
         IndexToolStripMenuItem.Checked = False
         For Each lig As ListViewItem In ListView1.Items
-            Dim test As Boolean = False
+            Dim groupfound As Boolean = False
             For Each group As ListViewGroup In ListView1.Groups
 
                 If group.Header = lig.Text Then
                     lig.Group = group
-                    test = True
+                    groupfound = True
                     Exit For
                 End If
             Next
-            If test = False Then
+            If groupfound = False Then
                 Dim groupeadd As New ListViewGroup
                 groupeadd.Header = lig.Text
                 ListView1.Groups.Add(groupeadd)
