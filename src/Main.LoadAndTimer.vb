@@ -238,8 +238,7 @@ Partial Public Class Main
             If Not updatedfromstart Then
                 ' Year 1 is the default DateTime, which means no update was ever recorded.
                 If My.Settings.lastupdate.Year <> 1 Then
-                    Dim timediff = Today - My.Settings.lastupdate
-                    Dim daysdiff As Integer = timediff.Days
+                    Dim daysdiff As Integer = (Today - My.Settings.lastupdate).Days
                     If daysdiff > 0 Then
                         Dim sayword As String = "days"
                         ' Weeks are checked first and reduce the number below 31, so the months

@@ -292,20 +292,17 @@ Partial Public Class Main
             playingfile.Checked = My.Settings.saveplayingfile
             selectfile.DropDownItems.Add(playingfile)
             saveas.Items.Add(selectfile)
-            Dim sep1 As New ToolStripSeparator
-            saveas.Items.Add(sep1)
+            saveas.Items.Add(New ToolStripSeparator)
             Dim formatedname As New ToolStripMenuItem
             formatedname.Text = "Edit Name of Track"
             formatedname.Enabled = False
             saveas.Items.Add(formatedname)
             Dim textname As New ToolStripTextBox
-            textname.Text = ""
             textname.Size = New Size(400, 23)
             textname.Text = nomfichier
             saveas.Items.Add(textname)
 
-            Dim sep2 As New ToolStripSeparator
-            saveas.Items.Add(sep2)
+            saveas.Items.Add(New ToolStripSeparator)
 
 
             If Not paths.Count = 0 Then

@@ -25,8 +25,7 @@ Partial Public Class Main
         Dim srch As String = """" + balisename + """: """
         Dim frst As Integer = InStr(json, srch)
         Dim scnd As Integer = InStr(frst + Len(srch), json, """")
-        Dim title As String = Mid(json, frst + Len(srch), scnd - (frst + Len(srch)))
-        Return title
+        Return Mid(json, frst + Len(srch), scnd - (frst + Len(srch)))
     End Function
     Private Sub MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MarkItAsPlayedInYourYouTubeAccountToolStripMenuItem.Click
         If My.Settings.markasplayed = False Then
@@ -122,8 +121,7 @@ Partial Public Class Main
         Next
     End Sub
     Private Sub StatusOfTheCacheFolderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StatusOfTheCacheFolderToolStripMenuItem.Click
-        Dim contenuInit As String = ""
-        contenuInit = "Status of " + My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + " : " + vbNewLine + vbNewLine
+        Dim contenuInit As String = "Status of " + My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + " : " + vbNewLine + vbNewLine
         contenuInit = contenuInit + CStr(IO.Directory.GetFiles(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData).Count) + " files" + vbNewLine
         Dim total As ULong = 0
         For Each _file As String In IO.Directory.GetFiles(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData)
@@ -258,7 +256,7 @@ Partial Public Class Main
     Private Sub NoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NoToolStripMenuItem.Click, SmartToolStripMenuItem.Click, AlwaysToolStripMenuItem.Click
         My.Settings.quitconfirm = sender.Text
         For Each item As System.Windows.Forms.ToolStripMenuItem In QuitConfirmationToolStripMenuItem.DropDownItems
-            If item.Text = CStr(My.Settings.quitconfirm) Then
+            If item.Text = My.Settings.quitconfirm Then
                 item.Checked = True
             Else
                 item.Checked = False
@@ -280,10 +278,10 @@ Partial Public Class Main
             If AxWindowsMediaPlayer1.URL <> "" Then
                 If (ToolStripButton6.Checked = True AndAlso AxWindowsMediaPlayer1.Ctlcontrols.currentPosition <= 2) And playingfileindex > 0 Then
                     playingfileindex -= 1
-                    AxWindowsMediaPlayer1.URL = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & CStr(playingfileindex) & ".mp3"
+                    AxWindowsMediaPlayer1.URL = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & playingfileindex & ".mp3"
                     Label1.Text = ListView1.Items(playingfileindex).SubItems(2).Text
                     Label4.Text = ListView1.Items(playingfileindex).Text
-                    Label3.Text = CStr(playingfileindex + 1)
+                    Label3.Text = playingfileindex + 1
                 Else
                     AxWindowsMediaPlayer1.Ctlcontrols.currentPosition() = 0
                 End If
@@ -329,8 +327,7 @@ Partial Public Class Main
 
     Private Sub darkmode(activate As Boolean)
         If activate Then
-            Dim clr As New Color
-            clr = Color.FromArgb(25, 25, 25)
+            Dim clr As Color = Color.FromArgb(25, 25, 25)
             Me.BackColor = clr
             TrackBar1.BackColor = clr
             TrackBar2.BackColor = clr

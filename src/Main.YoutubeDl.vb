@@ -396,8 +396,7 @@ Partial Public Class Main
             End If
         Next
 
-        webbrowsers.Remove(sender)
-        sender.Dispose()
+        webbrowsers.Remove(browser)
         browser.Dispose()
     End Sub
 

@@ -80,7 +80,6 @@ Public Class channels
             End If
         Next
         browser.Dispose()
-        sender.Dispose()
     End Sub
 
     Private Sub channels_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

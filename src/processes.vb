@@ -70,9 +70,7 @@ Public Class processes
     End Sub
     Private Sub ListView1_KeyDown(sender As Object, e As KeyEventArgs) Handles ListView1.KeyDown
         If e.KeyCode = Keys.Delete Then
-            Dim result
-            result = MsgBox("Kill selected processes ?", vbYesNo)
-            If result = vbYes Then
+            If MsgBox("Kill selected processes ?", vbYesNo) = vbYes Then
                 For Each item As ListViewItem In ListView1.SelectedItems
                     For Each process As Process In Main.processlist
 
