@@ -6,12 +6,6 @@ Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
     '
-    'Declaration of the history collection
-    '
-
-    'Requise par le Concepteur Windows Form
-
-    '
     'Menu Events
     '
     Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
