@@ -181,14 +181,14 @@ Partial Public Class Main
                         cachingprogress += 100
                     End If
                 End If
-                Dim nottagged As Boolean = False
+                Dim processrunning As Boolean = False
                 For Each p In processlist
                     ' While any process still has this URL in its arguments, the item stays in
                     ' caching. Once no process has it, the presence of the file decides between
                     ' Cached and Not Cached.
-                    If p.StartInfo.Arguments.Contains(i.SubItems(1).Text) Then nottagged = True
+                    If p.StartInfo.Arguments.Contains(i.SubItems(1).Text) Then processrunning = True
                 Next
-                If Not nottagged Then
+                If Not processrunning Then
                     ' Cache files are named by list position, so "3.mp3" belongs to whichever item
                     ' is at index 3. Playback uses the same naming.
                     If IO.File.Exists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & i.Index & ".mp3") Then
@@ -398,13 +398,13 @@ Partial Public Class Main
         If processlist.Count < My.Settings.maxinstances Then
             For Each i As ListViewItem In ListView1.Items
                 If i.SubItems(2).Text = "" Then
-                    Dim nottagged As Boolean = False
+                    Dim processrunning As Boolean = False
                     For Each p In processlist
                         ' The exact argument match skips items that already have a title request
                         ' running.
-                        If p.StartInfo.Arguments = "--get-title -- " & quoteargument(i.SubItems(1).Text) Then nottagged = True
+                        If p.StartInfo.Arguments = "--get-title -- " & quoteargument(i.SubItems(1).Text) Then processrunning = True
                     Next
-                    If Not nottagged Then
+                    If Not processrunning Then
                         threadoperator("--get-title -- " & quoteargument(i.SubItems(1).Text))
                         If processlist.Count >= My.Settings.maxinstances Then Exit For
                     End If

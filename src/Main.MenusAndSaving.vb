@@ -31,25 +31,25 @@ Partial Public Class Main
             Exit Sub
         End If
 
-        Dim closethebase As Boolean = True
+        Dim askconfirmation As Boolean = True
         If My.Settings.quitconfirm = "No" Then
-            closethebase = False
+            askconfirmation = False
         End If
 
         ' In "Smart" mode the prompt appears only while playing or when playback has not reached
         ' the last row; an empty list never prompts.
         If My.Settings.quitconfirm = "Smart" Then
             If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying Or Not playingfileindex = ListView1.Items.Count - 1 Then
-                closethebase = True
+                askconfirmation = True
             Else
-                closethebase = False
+                askconfirmation = False
             End If
             If ListView1.Items.Count = 0 Then
-                closethebase = False
+                askconfirmation = False
             End If
         End If
 
-        If closethebase Then
+        If askconfirmation Then
             If MsgBox("Are you sure you want to quit ?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
                 Exit Sub
@@ -74,13 +74,13 @@ Partial Public Class Main
 
         'Remove old watch_id
         Dim counter As Integer = -1
-        Dim temp As New List(Of String)
+        Dim seenurls As New List(Of String)
         Dim old As New List(Of Integer)
         For Each url As String In historycoll
             counter += 1
             If url.StartsWith("http") Then
                 Dim trouve As Boolean = False
-                For Each id As String In temp
+                For Each id As String In seenurls
                     If url = id Then
                         trouve = True
                     End If
@@ -93,7 +93,7 @@ Partial Public Class Main
                     old.Add(counter + 2)
                     old.Add(counter + 3)
                 Else
-                    temp.Add(url)
+                    seenurls.Add(url)
                 End If
             End If
         Next

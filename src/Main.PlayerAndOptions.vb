@@ -121,13 +121,13 @@ Partial Public Class Main
         For Each _file As String In IO.Directory.GetFiles(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData)
             total += FileLen(_file)
         Next
-        Dim total1 As Decimal = total / 1024 / 1024
-        Dim MB As String = "MB"
-        If total1 > 950 Then
-            total1 = total / 1024 / 1024 / 1024
-            MB = "GB"
+        Dim shownsize As Decimal = total / 1024 / 1024
+        Dim unit As String = "MB"
+        If shownsize > 950 Then
+            shownsize = total / 1024 / 1024 / 1024
+            unit = "GB"
         End If
-        contenuInit += IIf(Len(CStr(total1)) <= 4, CStr(total1), Mid(total1, 1, 4)) + MB + " (automatically removed when closing)"
+        contenuInit += IIf(Len(CStr(shownsize)) <= 4, CStr(shownsize), Mid(shownsize, 1, 4)) + unit + " (automatically removed when closing)"
         MsgBox(contenuInit)
     End Sub
     Private Sub ledindicator_Tick(sender As Object, e As EventArgs) Handles ledindicator.Tick

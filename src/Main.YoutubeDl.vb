@@ -200,16 +200,16 @@ Partial Public Class Main
             historycoll.Add("Nothing")
 
             If My.Settings.sortbychannelname Then
-                Dim ok As Boolean = False
+                Dim groupfound As Boolean = False
                 For Each fitableGroup As ListViewGroup In ListView1.Groups
                     If fitableGroup.Header = ListView1.Items(ListView1.Items.Count - 1).Text Then
                         ListView1.Items(ListView1.Items.Count - 1).Group = fitableGroup
-                        ok = True
+                        groupfound = True
                         Exit For
                     End If
                 Next
 
-                If Not ok Then
+                If Not groupfound Then
                     Dim newgroup As New ListViewGroup
                     newgroup.Header = ListView1.Items(ListView1.Items.Count - 1).Text
                     ListView1.Groups.Add(newgroup)
