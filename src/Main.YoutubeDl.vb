@@ -145,13 +145,24 @@ Partial Public Class Main
             processlist.Remove(p)
 
 
-            ' A process that has exited already can't be killed; it is still closed.
             Try
                 p.Kill()
+                p.Close()
+                p.Dispose()
             Catch
+                ' A process that has exited already can't be killed. Closing it stops the reading
+                ' of its streams, so it is closed once they have ended and its last error line has
+                ' reached SetTextError. WaitForExit waits for that end, off this thread, which hands
+                ' the line on.
+                Threading.ThreadPool.QueueUserWorkItem(Sub()
+                                                           Try
+                                                               p.WaitForExit()
+                                                               p.Close()
+                                                               p.Dispose()
+                                                           Catch
+                                                           End Try
+                                                       End Sub)
             End Try
-            p.Close()
-            p.Dispose()
         Catch
 
         End Try

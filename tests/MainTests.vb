@@ -482,11 +482,12 @@ Public Class MainTests
 
     <Fact>
     Public Sub YoutubeDlErrorsOfferToUpdateIt()
-        Ui.Settings.channels = Collection("https://www.youtube.com/channel/UCnone/videos", "None", "")
+        Ui.Settings.channels = Collection(One, "One", "one2", "https://www.youtube.com/channel/UCnone/videos", "None", "", "http://soundcloud.com/nobodyhere", "Nobody", "")
         Dim main As Main = Ui.Start()
         main.ToolStripButton1.PerformClick()
-        Ui.WaitFor(Function() Ui.Messages.Count > 0)
-        Assert.StartsWith("Looks like youtube-dl reported an error : " & vbNewLine & "ERROR:", Ui.Messages(0))
+        ' Each error line gets its own box, even when its process's output has ended first.
+        Ui.WaitFor(Function() Ui.Messages.Count = 2)
+        Assert.All(Ui.Messages, Sub(m) Assert.StartsWith("Looks like youtube-dl reported an error : " & vbNewLine & "ERROR:", m))
         Ui.WaitFor(Function() main.ToolStripButton1.Text = "Update")
     End Sub
 End Class
