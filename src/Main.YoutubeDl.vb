@@ -103,9 +103,11 @@ Partial Public Class Main
             Catch ex As Exception
             End Try
         ElseIf outLine.Data Is Nothing Then
-            ' The end of the output means the process has exited: it leaves processlist as
-            ' killprocess does, unless it was killed already.
+            ' The end of the output means the process is exiting. Once it has exited (it is
+            ' waited for up to a second), it leaves processlist as killprocess does, unless it was
+            ' killed already; killprocess then can't kill it, and reads its errors to the end.
             Try
+                sendingProcess.WaitForExit(1000)
                 Invoke(New MethodInvoker(Sub() If processlist.Contains(sendingProcess) Then killprocess(sendingProcess)))
             Catch ex As Exception
             End Try
